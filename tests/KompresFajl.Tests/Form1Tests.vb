@@ -153,8 +153,8 @@ Public Class Form1Tests
 
     <Fact>
     Public Sub BrowseDecompress_OffersKompresFilesAndPutsTheChosenOneInTheField()
-        Dim name As String = WriteSample() & ".kompres"
-        File.Move(Path.Combine(dir, "a.txt"), name)
+        Dim name As String = Path.Combine(dir, "a.txt.kompres")
+        File.WriteAllText(name, "")
         Using form As Form1 = Continued(False)
             Assert.Contains("(*.kompres)", Answer(form.Button2, name))
             Assert.Equal(name, form.txtFileToDeCompress.Text)
