@@ -66,7 +66,12 @@ Public Class Form1
         ' Deflate is always chosen here, so the output ends in ".kompres", which is the only
         ' filter the decompress dialog offers.
         Dim algorithm As enuAlgorithm = enuAlgorithm.Deflate
-        CompressFile(txtFileToCompress.Text, algorithm)
+        Try
+            CompressFile(txtFileToCompress.Text, algorithm)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Exit Sub
+        End Try
         grpRezultati.Top = GroupBox1.Top
         grpKompresuj.Visible = False
         btnKompresuj.Enabled = False
@@ -74,9 +79,9 @@ Public Class Form1
 
     Private Sub CompressFile(ByVal pFileName As String, ByVal pAlgorithm As enuAlgorithm)
         Dim buffer() As Byte
-        Dim zipStream As System.IO.Stream
+        Dim zipStream As System.IO.Stream = Nothing
         Dim origFile As System.IO.FileStream
-        Dim compFile As System.IO.FileStream
+        Dim compFile As System.IO.FileStream = Nothing
         Dim compressExtension As String
         Dim bytRead As Integer
         If pAlgorithm = enuAlgorithm.Deflate Then
@@ -85,33 +90,37 @@ Public Class Form1
             compressExtension = ".gz"
         End If
         origFile = New System.IO.FileStream(pFileName, IO.FileMode.Open)
-        ' The output sits beside the input as name plus extension, for example "a.txt" to
-        ' "a.txt.kompres", and an existing file of that name is overwritten.
-        compFile = New System.IO.FileStream(pFileName + compressExtension, FileMode.Create)
-        ' Deflate writes raw data without the GZip header, so a file must be decompressed with the
-        ' same algorithm it was written with.
-        If pAlgorithm = enuAlgorithm.Deflate Then
-            zipStream = New DeflateStream(compFile, CompressionMode.Compress)
-        Else
-            zipStream = New GZipStream(compFile, CompressionMode.Compress)
-        End If
-        ' An upper bound of 4095 gives a 4096-byte buffer.
-        ReDim buffer(4095)
-        Do
-            ' Only the bytRead bytes actually read are written, so a short last read is handled; 0
-            ' means end of file.
-            bytRead = origFile.Read(buffer, 0, buffer.Length)
-            If bytRead = 0 Then
-                Exit Do
+        Try
+            ' The output sits beside the input as name plus extension, for example "a.txt" to
+            ' "a.txt.kompres", and an existing file of that name is overwritten.
+            compFile = New System.IO.FileStream(pFileName + compressExtension, FileMode.Create)
+            ' Deflate writes raw data without the GZip header, so a file must be decompressed with the
+            ' same algorithm it was written with.
+            If pAlgorithm = enuAlgorithm.Deflate Then
+                zipStream = New DeflateStream(compFile, CompressionMode.Compress)
             Else
-                zipStream.Write(buffer, 0, bytRead)
+                zipStream = New GZipStream(compFile, CompressionMode.Compress)
             End If
-        Loop
-        ' The compression stream is closed first so it flushes its last block into compFile;
-        ' closing compFile first would lose the tail.
-        zipStream.Close()
-        origFile.Close()
-        compFile.Close()
+            ' An upper bound of 4095 gives a 4096-byte buffer.
+            ReDim buffer(4095)
+            Do
+                ' Only the bytRead bytes actually read are written, so a short last read is handled; 0
+                ' means end of file.
+                bytRead = origFile.Read(buffer, 0, buffer.Length)
+                If bytRead = 0 Then
+                    Exit Do
+                Else
+                    zipStream.Write(buffer, 0, bytRead)
+                End If
+            Loop
+        Finally
+            ' The compression stream is closed first so it flushes its last block into compFile;
+            ' closing compFile first would lose the tail. The streams are closed on an error too,
+            ' so no file stays locked.
+            If zipStream IsNot Nothing Then zipStream.Close()
+            origFile.Close()
+            If compFile IsNot Nothing Then compFile.Close()
+        End Try
         lblOrigFajl.Text = pFileName
         ' Sizes are read after all streams are closed, so they are final.
         lblVelicinaOrig.Text = (New FileInfo(pFileName)).Length.ToString & " bytova"
@@ -121,9 +130,9 @@ Public Class Form1
 
     Private Sub UnCompressFile(ByVal pFileName As String, ByVal pAlgorithm As enuAlgorithm)
         Dim buffer() As Byte
-        Dim zipStream As System.IO.Stream
+        Dim zipStream As System.IO.Stream = Nothing
         Dim origFile As System.IO.FileStream
-        Dim compFile As System.IO.FileStream
+        Dim compFile As System.IO.FileStream = Nothing
         Dim compressExtension As String
         Dim bytRead As Integer
         Dim destFileDir, destFileNoEx As Object
@@ -137,26 +146,34 @@ Public Class Form1
         destFileDir = IO.Path.GetDirectoryName(pFileName)
 
 
-        ' The output keeps the name minus its last extension, so "C:\d\a.txt.kompres" becomes
-        ' "C:\d\a.txt"; FileMode.Create overwrites an existing file of that name.
-        compFile = New System.IO.FileStream(destFileDir + "\" + destFileNoEx, FileMode.Create)
-        If pAlgorithm = enuAlgorithm.Deflate Then
-            zipStream = New DeflateStream(origFile, CompressionMode.Decompress)
-        Else
-            zipStream = New GZipStream(origFile, CompressionMode.Decompress)
-        End If
-        ReDim buffer(4095)
-        Do
-            bytRead = zipStream.Read(buffer, 0, buffer.Length)
-            If bytRead = 0 Then
-                Exit Do
+        Try
+            ' The output keeps the name minus its last extension, so "C:\d\a.txt.kompres" becomes
+            ' "C:\d\a.txt"; FileMode.Create overwrites an existing file of that name.
+            compFile = New System.IO.FileStream(destFileDir + "\" + destFileNoEx, FileMode.Create)
+            If pAlgorithm = enuAlgorithm.Deflate Then
+                zipStream = New DeflateStream(origFile, CompressionMode.Decompress)
             Else
-                compFile.Write(buffer, 0, bytRead)
+                zipStream = New GZipStream(origFile, CompressionMode.Decompress)
             End If
-        Loop
-        zipStream.Close()
-        origFile.Close()
-        compFile.Close()
+            ReDim buffer(4095)
+            Do
+                bytRead = zipStream.Read(buffer, 0, buffer.Length)
+                If bytRead = 0 Then
+                    Exit Do
+                Else
+                    compFile.Write(buffer, 0, bytRead)
+                End If
+            Loop
+        Catch When compFile IsNot Nothing
+            ' Data that is not valid Deflate stops the read part way, so the cut-off output is removed.
+            compFile.Close()
+            IO.File.Delete(compFile.Name)
+            Throw
+        Finally
+            If zipStream IsNot Nothing Then zipStream.Close()
+            origFile.Close()
+            If compFile IsNot Nothing Then compFile.Close()
+        End Try
         lblOrigFajl.Text = pFileName
         lblVelicinaOrig.Text = (New FileInfo(pFileName)).Length.ToString & " bytova"
         lblKomprFajl.Text = destFileDir + "\" + destFileNoEx
@@ -203,7 +220,12 @@ Public Class Form1
             Exit Sub
         End If
         Dim algorithm As enuAlgorithm = enuAlgorithm.Deflate
-        UnCompressFile(txtFileToDeCompress.Text, algorithm)
+        Try
+            UnCompressFile(txtFileToDeCompress.Text, algorithm)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+            Exit Sub
+        End Try
         grpRezultati.Top = GroupBox1.Top
         grpDekompresuj.Visible = False
         btnDekompresuj.Enabled = False

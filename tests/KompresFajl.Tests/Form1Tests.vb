@@ -61,8 +61,11 @@ Public Class Form1Tests
                 Next
             End Sub
         timer.Start()
-        button.PerformClick()
-        timer.Dispose()
+        Try
+            button.PerformClick()
+        Finally
+            timer.Dispose()
+        End Try
         Return seen
     End Function
 
@@ -152,6 +155,17 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub Compress_ReportsAnOutputInUseAndReleasesTheFile()
+        Dim name As String = WriteSample()
+        Using form As Form1 = Continued(True), inUse As New FileStream(name & ".kompres", FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+            form.txtFileToCompress.Text = name
+            Assert.NotNull(Answer(form.btnKompresuj))
+            Assert.True(form.btnKompresuj.Enabled)
+            File.Open(name, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub BrowseDecompress_OffersKompresFilesAndPutsTheChosenOneInTheField()
         Dim name As String = Path.Combine(dir, "a.txt.kompres")
         File.WriteAllText(name, "")
@@ -177,6 +191,19 @@ Public Class Form1Tests
             Assert.Equal("Dekompresovani fajl:", form.Label4.Text)
             Assert.Equal("Veličina dekompresovanog fajla:", form.Label5.Text)
             Assert.False(form.btnDekompresuj.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Decompress_ReportsDataThatIsNotDeflateAndLeavesNoOutput()
+        Dim name As String = Path.Combine(dir, "a.txt")
+        File.WriteAllText(name & ".kompres", "not deflate data")
+        Using form As Form1 = Continued(False)
+            form.txtFileToDeCompress.Text = name & ".kompres"
+            Assert.NotNull(Answer(form.btnDekompresuj))
+            Assert.False(File.Exists(name))
+            Assert.True(form.btnDekompresuj.Enabled)
+            File.Open(name & ".kompres", FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
         End Using
     End Sub
 
