@@ -67,7 +67,7 @@ Public Class Form1
         ' filter the decompress dialog offers.
         Dim algorithm As enuAlgorithm = enuAlgorithm.Deflate
         Try
-            CompressFile(txtFileToCompress.Text, algorithm)
+            CompressFile(txtFileToCompress.Text.Trim, algorithm)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Exit Sub
@@ -221,7 +221,7 @@ Public Class Form1
         End If
         Dim algorithm As enuAlgorithm = enuAlgorithm.Deflate
         Try
-            UnCompressFile(txtFileToDeCompress.Text, algorithm)
+            UnCompressFile(txtFileToDeCompress.Text.Trim, algorithm)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             Exit Sub
