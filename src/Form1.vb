@@ -132,7 +132,7 @@ Public Class Form1
         Dim buffer() As Byte
         Dim zipStream As System.IO.Stream = Nothing
         Dim origFile As System.IO.FileStream
-        Dim compFile As System.IO.FileStream = Nothing
+        Dim destFile As System.IO.FileStream = Nothing
         Dim compressExtension As String
         Dim bytRead As Integer
         Dim destFileDir, destFileNoEx As Object
@@ -149,7 +149,7 @@ Public Class Form1
         Try
             ' The output keeps the name minus its last extension, so "C:\d\a.txt.kompres" becomes
             ' "C:\d\a.txt"; FileMode.Create overwrites an existing file of that name.
-            compFile = New System.IO.FileStream(destFileDir + "\" + destFileNoEx, FileMode.Create)
+            destFile = New System.IO.FileStream(destFileDir + "\" + destFileNoEx, FileMode.Create)
             If pAlgorithm = enuAlgorithm.Deflate Then
                 zipStream = New DeflateStream(origFile, CompressionMode.Decompress)
             Else
@@ -161,18 +161,18 @@ Public Class Form1
                 If bytRead = 0 Then
                     Exit Do
                 Else
-                    compFile.Write(buffer, 0, bytRead)
+                    destFile.Write(buffer, 0, bytRead)
                 End If
             Loop
-        Catch When compFile IsNot Nothing
+        Catch When destFile IsNot Nothing
             ' Data that is not valid Deflate stops the read part way, so the cut-off output is removed.
-            compFile.Close()
-            IO.File.Delete(compFile.Name)
+            destFile.Close()
+            IO.File.Delete(destFile.Name)
             Throw
         Finally
             If zipStream IsNot Nothing Then zipStream.Close()
             origFile.Close()
-            If compFile IsNot Nothing Then compFile.Close()
+            If destFile IsNot Nothing Then destFile.Close()
         End Try
         lblOrigFajl.Text = pFileName
         lblVelicinaOrig.Text = (New FileInfo(pFileName)).Length.ToString & " bytova"
